@@ -21,7 +21,7 @@ Public Class IniFile
     End Function
 
     Private Declare Ansi Function WritePrivateProfileString Lib "kernel32.dll" Alias "WritePrivateProfileStringA" (ByVal lpApplicationName As String,
-    ByVal lpKeyName As String, ByVal lpString As String, ByVal lpFileName As String) As Integer
+    <MarshalAs(UnmanagedType.LPStr)> ByVal lpKeyName As String, <MarshalAs(UnmanagedType.LPStr)> ByVal lpString As String, ByVal lpFileName As String) As Integer
 
     Public Sub WriteValue(ByVal section As String, ByVal key As String, ByVal value As String)
         ' Through the Windows API, a Nothing key removes the whole section and a Nothing value
