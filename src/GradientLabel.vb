@@ -15,6 +15,7 @@ Public Class GradientLabel
         Dim Area = New Rectangle(0, 0, Width, Height)
         Dim GradientBrush = New LinearGradientBrush(Area, Gradient1, Gradient2, GradientDirection)
         e.Graphics.FillRectangle(GradientBrush, Area)
+        GradientBrush.Dispose()
 
         Dim StrFormat = New StringFormat()
         Dim SolidBrush = New SolidBrush(ForeColor)
@@ -24,6 +25,7 @@ Public Class GradientLabel
         StrFormat.LineAlignment = StringAlignment.Center
         e.Graphics.DrawString(Text, Font, SolidBrush, ClientRectangle, StrFormat)
         SolidBrush.Dispose()
+        StrFormat.Dispose()
         SolidBrush = Nothing
 
         ' Reapplied on every paint, so height 75, top docking and white text override other
