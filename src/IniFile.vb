@@ -13,10 +13,9 @@ Public Class IniFile
 
     Public Function ReadValue(ByVal section As String, ByVal key As String) As String
         Dim RetVal As New StringBuilder(255)
-        Dim i As Integer
         ' Missing keys return the empty default; values longer than the 255-character buffer come
         ' back truncated.
-        i = GetPrivateProfileString(section, key, "", RetVal, 255, Path)
+        GetPrivateProfileString(section, key, "", RetVal, 255, Path)
         Return RetVal.ToString
     End Function
 
