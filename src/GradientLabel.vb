@@ -19,14 +19,12 @@ Public Class GradientLabel
 
         Dim StrFormat = New StringFormat()
         Dim SolidBrush = New SolidBrush(ForeColor)
-        SolidBrush.Color = ForeColor
         StrFormat.FormatFlags = StringFormatFlags.NoWrap
         StrFormat.Alignment = StringAlignment.Center
         StrFormat.LineAlignment = StringAlignment.Center
         e.Graphics.DrawString(Text, Font, SolidBrush, ClientRectangle, StrFormat)
         SolidBrush.Dispose()
         StrFormat.Dispose()
-        SolidBrush = Nothing
 
         ' Reapplied on every paint, so height 75, top docking and white text override other
         ' settings after a repaint.
